@@ -45,6 +45,9 @@ Public Class Form1
             If IO.File.Exists(TextBox3.Text & "\WenJian.SL") Then
                 IO.File.Delete(TextBox3.Text & "\WenJian.SL")
             End If
+            ' Fi was listed before these deletions: the entries of files that are gone are dropped,
+            ' so that both modes count and read only the files that are there.
+            Fi = Array.FindAll(Fi, AddressOf IO.File.Exists)
             Label4.Text = "正在加密......"
             Ti = 0
             Timer1.Enabled = True
@@ -60,8 +63,8 @@ Public Class Form1
                     Do While En >= 10
                         En -= 9
                     Loop
-                    ' Fi was listed before the old archive and decryptor were deleted, so the
-                    ' File.Exists check skips their entries.
+                    ' Fi names only files that exist (see above), so each slot of XianCheng
+                    ' gets its thread.
                     ReDim XianCheng(0 To Fi.Count - 1)
                     Con = 0
                     For k As Integer = 0 To Fi.Count - 1
