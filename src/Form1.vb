@@ -8,10 +8,11 @@ Public Class Form1
         If File = Nothing Then Exit Sub
         Dim Qe As String = Nothing
         ' Skips the first and last characters of the command line, which drops the quotes around a
-        ' dragged path. For example, "C:\A" in quotes gives C:\A.
+        ' dragged path. For example, "C:\A" in quotes gives C:\A; a path without quotes is taken whole.
         For k As Integer = 1 To Len(Command()) - 2
             Qe = Qe & Command()(k)
         Next
+        If Not File.StartsWith("""") Then Qe = File
         If IO.Directory.Exists(Qe) Then
             TextBox3.Text = Qe
             Button1.Enabled = False
@@ -95,6 +96,8 @@ Public Class Form1
                             XianCheng(k).Start(Ti)
                         End If
                     Next
+                    ' With no file left no thread is started, so the run is finished here.
+                    If Fi.Count = 0 Then Chu()
                 Case 2
                     Dim Thr2 As New System.Threading.Thread(AddressOf Zhu)
                     Thr2.Start()
@@ -122,10 +125,9 @@ Public Class Form1
                 Exit Do
             End If
         Loop
-        Con += 1
         ' Only the thread that brings Con up to the slot count builds the archive and finishes the
-        ' run.
-        If Con = XianCheng.Count Then
+        ' run; the count is raised atomically, as the threads end at once.
+        If System.Threading.Interlocked.Increment(Con) = XianCheng.Count Then
             BianZi()
             Chu()
         End If
@@ -176,7 +178,8 @@ Public Class Form1
             TextBox1.Text = Nothing
             TextBox2.Text = Nothing
             TextBox3.Text = Nothing
-            Button3.Enabled = True
+            ' The path is cleared, so 加密 stays grey until a folder is chosen again.
+            Button3.Enabled = False
             Button1.Enabled = True
             Button2.Enabled = True
             ' Timer1 adds 100 per tick at the default 100 ms interval, so Ti is roughly

@@ -53,6 +53,7 @@ Partial Class ShuMi
         Me.TextBox1.Multiline = False
         Me.TextBox1.Name = "TextBox1"
         Me.TextBox1.ScrollBars = System.Windows.Forms.RichTextBoxScrollBars.None
+        Me.TextBox1.ShortcutsEnabled = False
         Me.TextBox1.Size = New System.Drawing.Size(180, 21)
         Me.TextBox1.TabIndex = 1
         Me.TextBox1.Text = ""

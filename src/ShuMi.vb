@@ -45,6 +45,8 @@ Public Class ShuMi
                     If i = TextBox1.SelectionStart Then
                         Str = Str & e.KeyChar
                     ElseIf i > TextBox1.SelectionStart And i <= TextBox1.SelectionLength + TextBox1.SelectionStart Then
+                        ' A selected character is replaced: its place in Pas is passed over.
+                        LikeLn = LikeLn + 1
                     Else
                         Str = Str & Mid(Pas, LikeLn, 1)
                         LikeLn = LikeLn + 1
@@ -60,6 +62,11 @@ Public Class ShuMi
             TextBox1.Text = Nothing
             Pas = Nothing
         End If
+    End Sub
+
+    Private Sub TextBox1_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TextBox1.KeyDown
+        ' Delete never reaches KeyPress, so it would change the box and not Pas.
+        If e.KeyCode = Keys.Delete Then e.Handled = True
     End Sub
 
     Private Sub PictureBox1_Click(sender As Object, e As System.EventArgs) Handles PictureBox1.Click
@@ -113,17 +120,15 @@ Public Class ShuMi
                 Str = Str & Char.Parse(CType(sender, Button).Text.Trim) '这里用CharParse是因为str最不再输出到文本框，文本
                 '框好像不支持直接赋值为char类型，所以使用char.parse将其转化为字符
             ElseIf i > TextBox1.SelectionStart And i <= TextBox1.SelectionLength + TextBox1.SelectionStart Then
+                LikeLn = LikeLn + 1
             Else
                 Str = Str & Mid(Pas, LikeLn, 1)
                 LikeLn = LikeLn + 1
             End If
         Next
         Pas = Str
-        If TextBox1.SelectedText = Nothing Then
-            TextBox1.AppendText("*")
-        Else
-            TextBox1.SelectedText = "*"
-        End If
+        ' The asterisk goes where the character went in Pas: over the selection, or at the caret.
+        TextBox1.SelectedText = "*"
     End Sub
     Sub Fo_Click(ByVal sender As Object, ByVal e As System.EventArgs)
         Dim f As Form = CType(sender, Form)

@@ -35,6 +35,8 @@ Public Class Form1Tests
         Using F As Form1 = DaKai(Lu)
             Assert.True(F.Button3.Enabled)
             JiaMi(F, "abcd")
+            ' The path is cleared, so 加密 waits for a folder.
+            Assert.False(F.Button3.Enabled)
         End Using
         ZhiYouMiWen(Lu)
         Assert.Equal(-1, JieWen(Lu, "abce"))
@@ -43,6 +45,12 @@ Public Class Form1Tests
         Assert.Equal("内容 of a.txt", IO.File.ReadAllText(IO.Path.Combine(Lu, "a.txt")))
         Assert.Equal("内容 of sub/b.txt", IO.File.ReadAllText(IO.Path.Combine(Lu, "sub", "b.txt")))
         Assert.Equal(3, IO.Directory.GetFiles(Lu, "*", IO.SearchOption.AllDirectories).Length)
+        ' A folder that holds only an old decryptor and archive leaves no file to encrypt.
+        Lu = DaAn.MuLu("加密大师-解密.exe", "WenJian.SL")
+        Using F As Form1 = DaKai(Lu)
+            JiaMi(F, "abcd")
+        End Using
+        ZhiYouMiWen(Lu)
     End Sub
 
     <Fact>
@@ -126,6 +134,23 @@ Public Class Form1Tests
             K.btn_Click(New Button With {.Text = "x"}, EventArgs.Empty)
             Assert.Equal("7x", K.Text)
             Assert.Equal("**", K.TextBox1.Text)
+            ' Typed or clicked, a character replaces the selected ones and goes in at the caret.
+            K.Text = "abcdef"
+            K.TextBox1.Select(1, 2)
+            AnJian.Invoke(K, {K.TextBox1, New KeyPressEventArgs("x"c)})
+            Assert.Equal("axdef", K.Text)
+            K.Text = "abcdef"
+            K.TextBox1.Select(1, 2)
+            For Each Jian In {"x", "y", "z"}
+                K.btn_Click(New Button With {.Text = Jian}, EventArgs.Empty)
+            Next
+            Assert.Equal("axyzdef", K.Text)
+            Assert.Equal("*******", K.TextBox1.Text)
+            ' Delete would change the box and not the password; the box's WndProc raises KeyDown first.
+            K.TextBox1.Select(0, 1)
+            Dim XiaoXi As Message = Message.Create(K.TextBox1.Handle, &H100, New IntPtr(Keys.Delete), IntPtr.Zero)
+            GetType(RichTextBox).GetMethod("WndProc", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(K.TextBox1, {XiaoXi})
+            Assert.Equal("*******", K.TextBox1.Text)
             K.ToolStripMenuItem1.PerformClick()
             Assert.Null(K.Text)
             Assert.Equal("", K.TextBox1.Text)
