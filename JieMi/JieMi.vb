@@ -9,9 +9,9 @@ Namespace My
                 If MiMa = Nothing Then Exit Sub
                 Dim Shu As Integer = JieWen(My.Application.Info.DirectoryPath, MiMa)
                 If Shu < 0 Then
-                    MsgBox("密码错误，请重新输入！", 48, "密码错误")
+                    MsgBox("密码错误，请重新输入！", MsgBoxStyle.Exclamation, "密码错误")
                 Else
-                    MsgBox("文件夹已解密，共还原" & Shu & "个文件。", 64, "解密成功")
+                    MsgBox("文件夹已解密，共还原" & Shu & "个文件。", MsgBoxStyle.Information, "解密成功")
                     Exit Sub
                 End If
             Loop

@@ -25,13 +25,13 @@ Public Class Form1
 
     Private Sub Button3_Click(sender As System.Object, e As System.EventArgs) Handles Button3.Click
         If TextBox1.Text = Nothing Then
-            MsgBox("密码为空，请重新输入！", 48, "密码为空")
+            MsgBox("密码为空，请重新输入！", MsgBoxStyle.Exclamation, "密码为空")
             Exit Sub
         ElseIf TextBox1.Text <> TextBox2.Text Then
-            MsgBox("两次输入的密码不相同，请重新输入！", 48, "密码错误")
+            MsgBox("两次输入的密码不相同，请重新输入！", MsgBoxStyle.Exclamation, "密码错误")
             Exit Sub
         ElseIf Len(TextBox1.Text) < 4 Then
-            MsgBox("密码长度太短，请重新输入", 48, "密码错误")
+            MsgBox("密码长度太短，请重新输入", MsgBoxStyle.Exclamation, "密码错误")
             Exit Sub
         Else
             Me.Cursor = Cursors.AppStarting
@@ -113,12 +113,11 @@ Public Class Form1
                 D = JiaM2(J(0), J(1), J(2))
             End If
             If D <> 1 Then
-                ' Style 5+48 shows Retry and Cancel. A result of 4 means Retry, which reruns the
-                ' same file. Cancel leaves the file as it is.
-                If MsgBox("文件：" & J(0) & "加密失败！", 5 + 48, "加密失败") = 4 Then
+                ' Retry reruns the same file. Cancel leaves the file as it is.
+                If MsgBox("文件：" & J(0) & "加密失败！", MsgBoxStyle.RetryCancel + MsgBoxStyle.Exclamation, "加密失败") = MsgBoxResult.Retry Then
                     Continue Do
                 Else
-                    MsgBox("你已选择跳过文件：" & J(0) & " ，请现在立即对该文件进行备份操作再单击是", 64, "跳过文件")
+                    MsgBox("你已选择跳过文件：" & J(0) & " ，请现在立即对该文件进行备份操作再单击是", MsgBoxStyle.Information, "跳过文件")
                     Exit Do
                 End If
             Else
@@ -184,7 +183,7 @@ Public Class Form1
             Button2.Enabled = True
             ' Timer1 adds 100 per tick at the default 100 ms interval, so Ti is roughly
             ' milliseconds. For example, 2300 shows as 2.3 seconds.
-            MsgBox("文件夹已加密成功，你现在可以打开文件夹下的解密程序浏览并编辑文件。" & vbLf & "用时：" & CStr(Ti / 1000) & "秒", 64, "加密成功")
+            MsgBox("文件夹已加密成功，你现在可以打开文件夹下的解密程序浏览并编辑文件。" & vbLf & "用时：" & CStr(Ti / 1000) & "秒", MsgBoxStyle.Information, "加密成功")
             Me.Cursor = Cursors.Default
             Ti = 0
             Timer1.Enabled = False
@@ -215,10 +214,10 @@ Public Class Form1
                     D = JiaM2(Fi(k), Fi(k), TextBox1.Text)
                 End If
                 If D <> 1 Then
-                    If MsgBox("文件：" & Fi(k) & "加密失败！", 5 + 48, "加密失败") = 4 Then
+                    If MsgBox("文件：" & Fi(k) & "加密失败！", MsgBoxStyle.RetryCancel + MsgBoxStyle.Exclamation, "加密失败") = MsgBoxResult.Retry Then
                         Continue Do
                     Else
-                        MsgBox("你已选择跳过文件：" & Fi(k) & " ，请现在立即对该文件进行备份操作再单击是", 64, "跳过文件")
+                        MsgBox("你已选择跳过文件：" & Fi(k) & " ，请现在立即对该文件进行备份操作再单击是", MsgBoxStyle.Information, "跳过文件")
                         Exit Do
                     End If
                 Else
@@ -296,7 +295,7 @@ Public Class Form1
         ' Closing is refused while Encrypt is disabled and a folder is still set, which covers
         ' scanning and encrypting.
         If Button3.Enabled = False And TextBox3.Text <> Nothing Then
-            MsgBox("加密尚未完成，请等待加密完成后再退出，否则所引起的文件损毁自负！", 48, "退出失败")
+            MsgBox("加密尚未完成，请等待加密完成后再退出，否则所引起的文件损毁自负！", MsgBoxStyle.Exclamation, "退出失败")
             e.Cancel = True
         End If
     End Sub

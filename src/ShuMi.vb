@@ -35,8 +35,8 @@ Public Class ShuMi
 
     Private Sub TextBox1_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TextBox1.KeyPress
         Dim Str As String = Nothing
-        ' Backspace (code 8) wipes the whole password, not one character.
-        If Asc(e.KeyChar) <> 8 Then
+        ' Backspace wipes the whole password, not one character.
+        If e.KeyChar <> ControlChars.Back Then
             If e.KeyChar Like "[a-zA-Z0-9]" Then
                 Dim LikeLn As Integer = 1 '用于计数真实字符的位置
                 ' Runs Len(Pas)+1 times so a caret at the end still inserts. Pas "abc", caret 1,
