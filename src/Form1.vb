@@ -141,11 +141,10 @@ Public Class Form1
     End Sub
 
     Private Sub Chu()
-        Dim Th As Long
-        Th = CInt(HeWen(Fi, TextBox3.Text, TextBox3.Text & "\WenJian.SL", TextBox1.Text))
+        HeWen(Fi, TextBox3.Text, TextBox3.Text & "\WenJian.SL", TextBox1.Text)
         Call KillJ(TextBox3.Text)
         Dim FS3 As IO.FileStream = IO.File.Create(TextBox3.Text & "\加密大师-解密.exe")
-        Dim Data() As Byte = My.Resources.Resource1.JIE.ToArray
+        Dim Data() As Byte = My.Resources.Resource1.JIE
         FS3.Write(Data, 0, Data.Count)
         FS3.Close()
         ' Encoding.Default writes the Chinese file name in the ANSI code page that the shell reads
@@ -226,11 +225,10 @@ Public Class Form1
             Loop
         Next
         BianZi()
-        Dim Th As Long
-        Th = CInt(HeWen(Fi, TextBox3.Text, TextBox3.Text & "\WenJian.SL", TextBox1.Text))
+        HeWen(Fi, TextBox3.Text, TextBox3.Text & "\WenJian.SL", TextBox1.Text)
         Call KillJ(TextBox3.Text)
         Dim FS3 As IO.FileStream = IO.File.Create(TextBox3.Text & "\加密大师-解密.exe")
-        Dim Data() As Byte = My.Resources.Resource1.JIE.ToArray
+        Dim Data() As Byte = My.Resources.Resource1.JIE
         FS3.Write(Data, 0, Data.Count)
         FS3.Close()
         Dim Sr As New IO.StreamWriter(TextBox3.Text & "\Desktop.ini", True, System.Text.Encoding.Default)
