@@ -59,7 +59,7 @@ Public Class Form1
                         En += Asc(Mid(TextBox1.Text, k, 1))
                     Next
                     ' Reduces the character-code sum to one digit from 1 to 9. For example, "abcd"
-                    ' sums to 97+98+99+100=394, which reduces to 7, so Ti(3) becomes 2 and JiaM2
+                    ' sums to 97+98+99+100=394, which reduces to 7, so CanShu(3) becomes 2 and JiaM2
                     ' is used.
                     Do While En >= 10
                         En -= 9
@@ -78,22 +78,21 @@ Public Class Form1
                             If El.Attributes <> IO.FileAttributes.Normal Then
                                 El.Attributes = IO.FileAttributes.Normal
                             End If
-                            ' This local array is the argument for one thread; the elapsed-time
-                            ' field Ti keeps counting.
-                            Dim Ti(3) As String
-                            Ti(0) = Fi(k)
-                            Ti(1) = Ti(0)
-                            Ti(2) = TextBox1.Text
+                            ' The argument for one thread: source, target, password and method.
+                            Dim CanShu(3) As String
+                            CanShu(0) = Fi(k)
+                            CanShu(1) = CanShu(0)
+                            CanShu(2) = TextBox1.Text
                             If En < 5 Then
                                 ' The value is stored as the string "1" or "2"; Jia compares it
                                 ' with 1.
-                                Ti(3) = 1
+                                CanShu(3) = 1
                             Else
-                                Ti(3) = 2
+                                CanShu(3) = 2
                             End If
                             ' One thread is started per file, and all of them run at once.
                             XianCheng(k) = New System.Threading.Thread(AddressOf Jia)
-                            XianCheng(k).Start(Ti)
+                            XianCheng(k).Start(CanShu)
                         End If
                     Next
                     ' With no file left no thread is started, so the run is finished here.
